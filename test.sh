@@ -8,7 +8,8 @@ site=$!
 trap 'kill -- -$site' EXIT
 for try in $(seq 120); do
     curl -sf -o /dev/null http://localhost:8080/Resultdisplay.aspx && break
-    kill -0 $site && sleep 1
+    kill -0 $site
+    sleep 1
 done
 mysql < tests/testdata.sql
 dotnet test tests
