@@ -87,8 +87,8 @@ Partial Class _ResultDisplay
             Drop01.Text = (Today.Year)
             lstItem = New ListItem
             lstItem.Text = "Class - X"
-            ' These values are sent as @ClassCode in ResultNew. They must match the ClassCode
-            ' values stored in resultmast.
+            ' These values are sent as @ClassCode in both lookups. They must match the ClassCode
+            ' values stored in resultdetl and resultmast.
             lstItem.Value = ("001")
             Drop02.Items.Add(lstItem)
 
@@ -109,13 +109,15 @@ Partial Class _ResultDisplay
         ' This clears the labels so values from an earlier search do not remain. The old path
         ' never sets lblMName, so it stays empty there.
         Reset_Text()
-        ' This query filters on roll number alone, not on the chosen year or class, and only the
-        ' first returned row is shown. The six inner joins to subjectmast mean a row is dropped if
+        ' This query filters on the chosen year, class and roll number, and only the first
+        ' returned row is shown. The six inner joins to subjectmast mean a row is dropped if
         ' any of its six subject codes has no match there, so such a student falls through to the
         ' newer table.
-        SqlInf = "select a.ResYear,a.StdRollNo, a.StdName, a.ClassCode, a.StdRgnNo,  a.StdFName, a.StdMName, b.SubjectDesc as Sub1, c.SubjectDesc as Sub2, d.SubjectDesc as Sub3, e.SubjectDesc as Sub4, f.SubjectDesc as Sub5, g.SubjectDesc as Sub6, a.MaxMarks01, a.MaxMarks02, a.MaxMarks03, a.MaxMarks04, a.MaxMarks05, a.MaxMarks06, a.Theory01, a.Theory02, a.Theory03, a.Theory04, a.Theory05, a.Theory06, a.Practical01, a.Practical02, a.Practical03, a.Practical04, a.Practical05, a.Practical06, a.Total01, a.Total02, a.Total03, a.Total04, a.Total05, a.Total06, a.StdTotal from resultdetl a,subjectmast b,subjectmast c,subjectmast d,subjectmast e,subjectmast f,subjectmast g where a.SubCode01=b.SubjectCode and a.SubCode02=c.SubjectCode and a.SubCode03=d.SubjectCode and a.SubCode04=e.SubjectCode and a.SubCode05=f.SubjectCode and a.SubCode06=g.SubjectCode and  a.StdRollNo=@StdRollNo"
+        SqlInf = "select a.ResYear,a.StdRollNo, a.StdName, a.ClassCode, a.StdRgnNo,  a.StdFName, a.StdMName, b.SubjectDesc as Sub1, c.SubjectDesc as Sub2, d.SubjectDesc as Sub3, e.SubjectDesc as Sub4, f.SubjectDesc as Sub5, g.SubjectDesc as Sub6, a.MaxMarks01, a.MaxMarks02, a.MaxMarks03, a.MaxMarks04, a.MaxMarks05, a.MaxMarks06, a.Theory01, a.Theory02, a.Theory03, a.Theory04, a.Theory05, a.Theory06, a.Practical01, a.Practical02, a.Practical03, a.Practical04, a.Practical05, a.Practical06, a.Total01, a.Total02, a.Total03, a.Total04, a.Total05, a.Total06, a.StdTotal from resultdetl a,subjectmast b,subjectmast c,subjectmast d,subjectmast e,subjectmast f,subjectmast g where a.SubCode01=b.SubjectCode and a.SubCode02=c.SubjectCode and a.SubCode03=d.SubjectCode and a.SubCode04=e.SubjectCode and a.SubCode05=f.SubjectCode and a.SubCode06=g.SubjectCode and  a.StdRollNo=@StdRollNo and a.ResYear=@ResYear and a.ClassCode=@ClassCode"
         MySqlCmd = New MySqlCommand(SqlInf, objDataClass.db)
         MySqlCmd.Parameters.AddWithValue("@StdRollNo", TextBox1.Text)
+        MySqlCmd.Parameters.AddWithValue("@ResYear", Drop01.SelectedValue)
+        MySqlCmd.Parameters.AddWithValue("@ClassCode", Drop02.SelectedValue)
         Try
             objDataClass.db.Open()
             MySqlRdr = MySqlCmd.ExecuteReader()
@@ -192,7 +194,7 @@ Partial Class _ResultDisplay
         NewResult.Visible = True
         SqlInf = "select ResultCode, ResultYear, StudName, FName, MName, DOB, ClassCode, RegnNo, RegnYr, RollNo, ExamYr, CenterCode, CenterName, SubComCode from resultmast where ResultYear=@ResultYear and ClassCode=@ClassCode and  RollNo=@RollNo"
         MySqlCmd = New MySqlCommand(SqlInf, objDataClass.dbnew)
-        ' Unlike the old table, the newer lookup needs year, class and roll number to all match.
+        ' Like the old table, the newer lookup needs year, class and roll number to all match.
         MySqlCmd.Parameters.AddWithValue("@ResultYear", Drop01.SelectedValue)
         MySqlCmd.Parameters.AddWithValue("@ClassCode", Drop02.SelectedValue)
         MySqlCmd.Parameters.AddWithValue("@RollNo", TextBox1.Text)

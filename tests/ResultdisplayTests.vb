@@ -82,10 +82,11 @@ Public Class ResultdisplayTests
     End Sub
 
     <Fact>
-    Public Sub OlderLookupGoesByRollNumberAlone()
-        Dim Html As String = Submit("2050", "002", "9101")
-        Assert.Contains("<span id=""lblYear"">2019</span>", Html)
-        Assert.Contains("<span id=""lblSub1"">English</span>", Html)
+    Public Sub OlderLookupNeedsYearClassAndRoll()
+        AssertNoResult(Submit("2019", "002", "9101"))
+        Dim Html As String = Submit("2024", "001", "9101")
+        Assert.Contains("<span id=""lblName"">Later Row</span>", Html)
+        Assert.DoesNotContain("id=""lblSub1""", Html)
     End Sub
 
     <Fact>
