@@ -172,6 +172,8 @@ Partial Class _ResultDisplay
             objDataClass.db.Close()
         Catch ex As Exception
             lblMsg.Text = "Record Searching Operation -  Error" & Err.Description
+        Finally
+            objDataClass.db.Close()
         End Try
 
     End Sub
@@ -187,7 +189,7 @@ Partial Class _ResultDisplay
     End Sub
 
     Private Sub ResultNew()
-        Dim MySqlRdr As MySqlDataReader
+        Dim MySqlRdr As MySqlDataReader = Nothing
         Dim ResCode As String = ""
 
         oldResult.Visible = False
@@ -222,7 +224,7 @@ Partial Class _ResultDisplay
         Catch ex As Exception
             lblMsg.Text = "Record Searching Operation -  Error" & Err.Description
         Finally
-            MySqlRdr.Close()
+            If MySqlRdr IsNot Nothing Then MySqlRdr.Close()
             objDataClass.dbnew.Close()
         End Try
         ' ResCode stays empty both when no row matched and when the first query failed, so either
