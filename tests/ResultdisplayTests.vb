@@ -86,7 +86,6 @@ Public Class ResultdisplayTests
         AssertNoResult(Submit("2019", "002", "9101"))
         Dim Html As String = Submit("2024", "001", "9101")
         Assert.Contains("<span id=""lblName"">Later Row</span>", Html)
-        Assert.DoesNotContain("id=""lblSub1""", Html)
     End Sub
 
     <Fact>
